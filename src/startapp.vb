@@ -149,6 +149,24 @@ Module startapp
         ' Writes data to XML file
         dss.WriteXml(MyPath() & "\zalterenZip_log.xml")
 
+        showlog(dss, frm1)
+    End Sub
+
+    ''' <summary>
+    ''' Creates the log with the five columns that addlog fills, loads the one saved beside the
+    ''' program and shows it.
+    ''' </summary>
+    Public Sub loadlog(ByVal frm1 As Form1)
+        ds = New DataSet("zalterenZip_log")
+        ds.Tables.Add("entry")
+        For Each column As String In New String() {"time", "source", "deleted", "action", "target"}
+            ds.Tables(0).Columns.Add(column)
+        Next
+        If System.IO.File.Exists(MyPath() & "\zalterenZip_log.xml") Then ds.ReadXml(MyPath() & "\zalterenZip_log.xml")
+        showlog(ds, frm1)
+    End Sub
+
+    Public Sub showlog(ByVal dss As DataSet, ByVal frm1 As Form1)
         ' Cleared first because the loop appends every row. Without this, each call would repeat
         ' the whole log after the old text.
         frm1.TextBox5.Text = ""
