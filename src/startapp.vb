@@ -53,7 +53,7 @@ Module startapp
             f.Show()
             Application.Run(f)
             ' if a zip file is received
-        ElseIf Microsoft.VisualBasic.Right(args(0), 4) = ".zip" Then
+        ElseIf LCase(Microsoft.VisualBasic.Right(args(0), 4)) = ".zip" Then
             Dim f As New Form1
             f.Show()
             ' These indices follow the page order in Form1. Reordering the pages there changes
@@ -64,7 +64,7 @@ Module startapp
             f.MyViewZipFile(f.TextBox2.Text, f.TextBox3.Text)
             Application.Run(f)
             ' if a tar.gz archive is received
-        ElseIf Microsoft.VisualBasic.Right(args(0), 7) = ".tar.gz" Then
+        ElseIf LCase(Microsoft.VisualBasic.Right(args(0), 7)) = ".tar.gz" Then
             Dim f As New Form1
             f.Show()
             f.TabControl1.SelectedIndex = 2
@@ -73,7 +73,7 @@ Module startapp
             f.show_tar_archive(f.TextBox4.Text)
             Application.Run(f)
             ' if a tar archive is received
-        ElseIf Microsoft.VisualBasic.Right(args(0), 4) = ".tar" Then
+        ElseIf LCase(Microsoft.VisualBasic.Right(args(0), 4)) = ".tar" Then
             Dim f As New Form1
             f.Show()
             f.TabControl1.SelectedIndex = 2
@@ -82,7 +82,7 @@ Module startapp
             f.show_tar_archive(f.TextBox4.Text)
             Application.Run(f)
             ' if the argument is a gzip file
-        ElseIf Microsoft.VisualBasic.Right(args(0), 3) = ".gz" Then
+        ElseIf LCase(Microsoft.VisualBasic.Right(args(0), 3)) = ".gz" Then
             Dim f As New Form1
             f.Show()
             f.TabControl1.SelectedIndex = 1
@@ -90,7 +90,7 @@ Module startapp
             f.ListBox6.Items.Add(args(0))
             Application.Run(f)
             ' if the argument is a bzip file
-        ElseIf Microsoft.VisualBasic.Right(args(0), 3) = ".bz" Then
+        ElseIf LCase(Microsoft.VisualBasic.Right(args(0), 3)) = ".bz" Or LCase(Microsoft.VisualBasic.Right(args(0), 4)) = ".bz2" Then
             Dim f As New Form1
             f.Show()
             f.TabControl1.SelectedIndex = 3
@@ -98,7 +98,7 @@ Module startapp
             f.ListBox8.Items.Add(args(0))
             Application.Run(f)
             ' if the argument is a tea file
-        ElseIf Microsoft.VisualBasic.Right(args(0), 4) = ".tea" Then
+        ElseIf LCase(Microsoft.VisualBasic.Right(args(0), 4)) = ".tea" Then
             Dim f As New Form1
             f.Show()
             f.TabControl1.SelectedIndex = 4
@@ -107,7 +107,7 @@ Module startapp
             f.RadioButton4.Checked = True
             Application.Run(f)
             ' if the argument is an XTea file
-        ElseIf Microsoft.VisualBasic.Right(args(0), 5) = ".xtea" Then
+        ElseIf LCase(Microsoft.VisualBasic.Right(args(0), 5)) = ".xtea" Then
             Dim f As New Form1
             f.Show()
             f.TabControl1.SelectedIndex = 4

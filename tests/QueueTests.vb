@@ -37,6 +37,18 @@ Public Class QueueTests
         Assert.Equal(0, ds.Tables(0).Rows.Count)
     End Sub
 
+    <Theory>
+    <InlineData("a.txt.bz2")>
+    <InlineData("A.TXT.BZ")>
+    Public Sub ABZip2FileOnTheCommandLineIsQueuedForExpanding(ByVal name As String)
+        Dim bz As String = MakeFile(name)
+        Start(New String() {bz}, Sub(f)
+                                     Assert.Equal(3, f.TabControl1.SelectedIndex)
+                                     Assert.Equal(1, f.TabControl5.SelectedIndex)
+                                     Assert.Equal(New Object() {bz}, f.ListBox8.Items.Cast(Of Object)())
+                                 End Sub)
+    End Sub
+
     <Fact>
     Public Sub GZipCompressThenExpandGivesBackTheSameBytes()
         Dim a() As Byte = File.ReadAllBytes(MakeFile("a.txt"))
@@ -63,8 +75,10 @@ Public Class QueueTests
                                  End Sub)
     End Sub
 
-    <Fact>
-    Public Sub ATarGzListsItsEntriesOnTheCommandLineAndExpandsToTheSameBytes()
+    <Theory>
+    <InlineData("both.tar.gz")>
+    <InlineData("BOTH.TAR.GZ")>
+    Public Sub ATarGzListsItsEntriesOnTheCommandLineAndExpandsToTheSameBytes(ByVal name As String)
         Dim a() As Byte = File.ReadAllBytes(MakeFile("a.txt"))
         Dim b() As Byte = File.ReadAllBytes(MakeFile(Path.Combine("sub", "b.bin"), 70000))
         Dim f As Form1 = Page(2, 0)
@@ -72,7 +86,7 @@ Public Class QueueTests
         f.ListBox3.Items.Add(Path.Combine(Folder, "sub", "b.bin"))
         f.CheckBox3.Checked = False
         f.CheckBox4.Checked = True
-        Dim tar As String = Path.Combine(Folder, "both.tar.gz")
+        Dim tar As String = Path.Combine(Folder, name)
         f.create_tar_archive(tar)
         Assert.True(Exists("a.txt"))
 

@@ -75,9 +75,11 @@ Public MustInherit Class Ui
     Protected Sub Start(ByVal args() As String, ByVal look As Action(Of Form1))
         Dim timer As New Timer With {.Interval = 100}
         Dim failure As Exception = Nothing
+        Dim shown As Boolean = False
         AddHandler timer.Tick,
             Sub()
                 timer.Stop()
+                shown = True
                 Dim f As Form1 = Application.OpenForms.OfType(Of Form1)().Last()
                 Try
                     look(f)
@@ -89,6 +91,7 @@ Public MustInherit Class Ui
         timer.Start()
         Main(args)
         timer.Dispose()
+        Assert.True(shown, "no window was shown")
         If failure IsNot Nothing Then Throw failure
     End Sub
 End Class
