@@ -122,8 +122,7 @@ Module startapp
     Public Function MyPath() As String ' returns the application path
         ' This is the folder of the executing assembly's first module, not the current directory,
         ' so the log goes beside the program wherever it is started from.
-        Dim a As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName)
-        MyPath = a
+        MyPath = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName)
     End Function
 
     ''' <summary>
