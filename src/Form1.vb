@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Imports System.IO
-Imports ICSharpCode.SharpZipLib.Checksums
+Imports ICSharpCode.SharpZipLib.Checksum
 Imports ICSharpCode.SharpZipLib.Zip
 Imports System.Security.Cryptography
 
